@@ -1,0 +1,2 @@
+create table restaurant (restid integer primary key autoincrement, Name text, road text, City text, pcode text, county text, Tel text, www text, email text, FoodType text, eatin bit, takeaway bit, licensed bit, Cost text, notes text, directions text, mustreserve bit, carpark bit, children bit, r_parking text, r_location text, r_value text, r_quality text, r_atmosphere text, r_service text, r_style text);
+create table license ([key] text);
