@@ -33,9 +33,12 @@ Public Class JobTests
         Directory.Delete(Folder, True)
     End Sub
 
-    Private Function Query(ByVal sql As String) As DataTable
+    Private Function Query(ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
         Dim table As New DataTable
         Using adapter As New SqliteDataAdapter(sql, Database)
+            For Each value As Object In values
+                adapter.SelectCommand.Parameters.AddWithValue(Nothing, value)
+            Next
             adapter.Fill(table)
         End Using
         Return table
@@ -43,13 +46,13 @@ Public Class JobTests
 
     Private Sub Seed(ByVal ParamArray names As String())
         For Each name As String In names
-            Query("insert into restaurant (name) values ('" & name & "')")
+            Query("insert into restaurant (name) values (?)", name)
         Next
     End Sub
 
     Private Sub SeedEntry()
-        Dim values = Entry.Split("|"c).Select(Function(v) If(v = "True", "1", If(v = "False", "0", "'" & v & "'")))
-        Query("insert into restaurant (" & Columns & ") values (" & String.Join(",", values) & ")")
+        Dim values = Entry.Split("|"c).Select(Function(v) If(v = "True" OrElse v = "False", CObj(CBool(v)), v))
+        Query("insert into restaurant (" & Columns & ") values (" & String.Join(",", values.Select(Function(v) "?")) & ")", values.ToArray())
     End Sub
 
     Private Function Grid() As String

@@ -29,10 +29,9 @@ Namespace Global.Janus.Windows.ExplorerBar
             For Each group As ExplorerBarGroup In Groups
                 Controls.Add(New Label With {.Text = group.Text, .Font = New Drawing.Font(Font, Drawing.FontStyle.Bold), .AutoSize = True})
                 For Each item As ExplorerBarItem In group.Items
-                    Dim clicked As ExplorerBarItem = item
                     Dim button As New Button With {.Text = item.Text, .FlatStyle = FlatStyle.Flat, .AutoSize = True}
                     button.FlatAppearance.BorderSize = 0
-                    AddHandler button.Click, Sub() RaiseEvent ItemClick(Me, New ItemEventArgs With {.Item = clicked})
+                    AddHandler button.Click, Sub() RaiseEvent ItemClick(Me, New ItemEventArgs With {.Item = item})
                     Controls.Add(button)
                 Next
             Next
