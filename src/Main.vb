@@ -99,6 +99,7 @@ Public Class Main
             End With
 
         ElseIf e.Item.Key = "edit" Then
+            If gxMain.GetRow Is Nothing Then Exit Sub
             With Me
                 Dim f As New Restaurant
                 f.cn = cn
@@ -110,6 +111,7 @@ Public Class Main
 
         ElseIf e.Item.Key = "del" Then
             Dim cmd As OleDbCommand
+            If gxMain.GetRow Is Nothing Then Exit Sub
             With Me
                 ' Answering No leaves the row untouched.
                 If MsgBox("Are you sure ?", MsgBoxStyle.YesNo, "EVNEVIK") = MsgBoxResult.No Then Exit Sub
@@ -153,20 +155,22 @@ Public Class Main
     ''' </summary>
     Private Sub PrintMe()
         Dim oWord
+        Dim dr As OleDbDataReader = Nothing
+        If gxMain.GetRow Is Nothing Then Exit Sub
         Try
             ' Word is started and made visible before the query runs. If no row matches, Word
             ' stays open with an empty document.
             oWord = CreateObject("word.application")
             oWord.documents.add()
             oWord.Parent.Visible = True
-            ' Any exception in this block, including a database error, ends in the "Word is
-            ' required" message.
+            ' Any exception in this block closes the reader. Only a failure to start Word ends in
+            ' the "Word is required" message.
             Dim cmd As OleDbCommand = New OleDbCommand
             cmd.Connection = cn
             cmd.CommandType = CommandType.Text
             cmd.CommandText = "select * from restaurant where restid=?"
             cmd.Parameters.AddWithValue("restid", gxMain.GetRow.Cells(0).Value)
-            Dim dr As OleDbDataReader = cmd.ExecuteReader
+            dr = cmd.ExecuteReader
             While dr.Read
                 If Not IsDBNull(dr("name")) Then
                     oWord.selection.typetext(dr("name"))
@@ -281,7 +285,12 @@ Public Class Main
             End While
             dr.Close()
         Catch ex As Exception
-            MsgBox("Word is required in order to print the report.", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "EVNEVIK")
+            If dr IsNot Nothing Then dr.Close()
+            If oWord Is Nothing Then
+                MsgBox("Word is required in order to print the report.", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "EVNEVIK")
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "EVNEVIK")
+            End If
         End Try
     End Sub
 

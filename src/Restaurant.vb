@@ -139,7 +139,7 @@ Public Class Restaurant
     Private Sub tbMain_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbMain.ButtonClick
         ' Buttons are told apart by their Text, so renaming a toolbar button changes what it does.
         If e.Button.Text = "Save" Then
-            ' Only Save checks for a name; the Close button saves without this check.
+            ' Save asks for a name; Close adds no new entry without one.
             If txtName.Text = "" Then
                 MsgBox("Please enter a name.", MsgBoxStyle.Information, "EVNEVIK")
                 Exit Sub
@@ -153,10 +153,10 @@ Public Class Restaurant
             End If
 
         ElseIf e.Button.Text = "Close" Then
-            ' Close also writes the form. A new entry goes through the add limit again; an
-            ' existing one is updated.
+            ' Close also writes the form. A new entry with a name goes through the add limit
+            ' again; an existing one is updated.
             If id = 0 Then
-                SaveEntry()
+                If txtName.Text <> "" Then SaveEntry()
             Else
                 UpdateEntry()
             End If
@@ -234,14 +234,14 @@ Public Class Restaurant
                 .Parameters.AddWithValue("r_service", Me.cbRService.Text)
                 .Parameters.AddWithValue("r_style", Me.cbRStyle.Text)
                 Try
-                    '** need this exception handler otherwise ADO complains about record not found **'
                     .ExecuteNonQuery()
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "EVNEVIK")
+                    Exit Sub
                 End Try
             End With
-            ' The form is closed before the main list is reloaded. When the limit refuses the add,
-            ' the form stays open.
+            ' The form is closed before the main list is reloaded. When the limit refuses the add
+            ' or the insert fails, the form stays open.
             Call Me.Close()
             mainFrm.LoadMyRestaurants()
         End If
@@ -308,12 +308,12 @@ Public Class Restaurant
             .Parameters.AddWithValue("r_atmosphere", Me.cbRAtmosphere.Text)
             .Parameters.AddWithValue("r_service", Me.cbRService.Text)
             .Parameters.AddWithValue("r_style", Me.cbRStyle.Text)
-            ' Any error is caught and dropped, so a failed write shows no message and the main
-            ' list is still reloaded.
+            ' A failed write is shown, and the main list is not reloaded.
             Try
                 .ExecuteNonQuery()
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "EVNEVIK")
+                Exit Sub
             End Try
         End With
         mainFrm.LoadMyRestaurants()

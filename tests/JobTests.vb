@@ -141,6 +141,10 @@ Public Class JobTests
                 pair.c.Text = pair.v
             End If
         Next
+        Query("create trigger refuse before insert on restaurant begin select raise(abort, 'disk full'); end")
+        Assert.EndsWith("disk full", Assert.Single(Answering("OK", Sub() Press(f, f.btnSave))))
+        Assert.False(f.IsDisposed)
+        Query("drop trigger refuse")
         Press(f, f.btnSave)
         Assert.Equal(Entry, Stored())
         Assert.True(f.IsDisposed)
@@ -153,8 +157,10 @@ Public Class JobTests
         ClickItem("New restaurant")
         Dim f = OpenForm(Of Restaurant)()
         Assert.Equal({"Please enter a name."}, Answering("OK", Sub() Press(f, f.btnSave)))
-        Assert.Equal(0, Query("select * from restaurant").Rows.Count)
         Assert.False(f.IsDisposed)
+        Press(f, f.btnClose)
+        Assert.Equal(0, Query("select * from restaurant").Rows.Count)
+        Assert.True(f.IsDisposed)
     End Sub
 
     <Fact>
@@ -182,6 +188,10 @@ Public Class JobTests
         f.txtName.Text = "Beta"
         f.ckEatIn.Checked = False
         f.cbRStyle.SelectedItem = "Poor"
+        Query("create trigger refuse before update on restaurant begin select raise(abort, 'disk full'); end")
+        Assert.EndsWith("disk full", Assert.Single(Answering("OK", Sub() Press(f, f.btnSave))))
+        Assert.Equal(Entry, Stored())
+        Query("drop trigger refuse")
         Press(f, f.btnClose)
         Assert.Equal(Entry.Replace("Alpha", "Beta").Replace("French|True", "French|False").Replace("Poor|Good", "Poor|Poor"), Stored())
         Assert.True(f.IsDisposed)
@@ -200,6 +210,12 @@ Public Class JobTests
         Answering("Yes", Sub() ClickItem("Delete restaurant"))
         Assert.Equal("Alpha", Grid())
         Assert.Equal("Alpha", Query("select name from restaurant").Rows(0)(0))
+        Answering("Yes", Sub() ClickItem("Delete restaurant"))
+        ' With no row left, edit, delete and print do nothing.
+        For Each item As String In {"Edit restaurant", "Delete restaurant", "Print details"}
+            Assert.Empty(Answering("OK", Sub() ClickItem(item)))
+        Next
+        Assert.Equal({Shown}, Application.OpenForms.Cast(Of Form)())
     End Sub
 
     <Fact>
