@@ -19,7 +19,6 @@ Partial Public Class AddKey
     Public cn As OleDbConnection
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        Dim sql As String
         Dim cmd As OleDbCommand
 
         ' Text is not trimmed, so surrounding spaces make the key wrong.
